@@ -71,8 +71,8 @@ Public Class frmMain
             ' With AutoPoll the form starts minimized and out of the taskbar, reachable only
             ' through the tray icon.
             If oConfig.AutoPoll = True Then
-                Me.WindowState = FormWindowState.Minimized
                 Me.ShowInTaskbar = False
+                Me.WindowState = FormWindowState.Minimized
                 btnStart_Click(Me, New System.EventArgs)
             End If
 
@@ -490,7 +490,7 @@ Public Class frmMain
             'instantiate the ftp class and get ready to connect and log on to the server (root)
             ftp = New CMSFTPExample(oConfig.FTPIP, "", oConfig.FTPID, oConfig.FTPPW, 21)
             'do the login 
-1:          If ftp.Login() = False Then Throw New Exception("Error in frmMain : FTPUploadFile at line " & Erl() & ". Unable to Login to FTP Server!")
+1:          If ftp.Login() = False Then Throw New Exception("Error in frmMain : FTPUploadFile at line " & Err.Erl & ". Unable to Login to FTP Server!")
 2:          ftp.UploadFile(oConfig.UpdateFile)
             ftp.CloseConnection()
 
@@ -518,8 +518,8 @@ Public Class frmMain
             Me.WindowState = FormWindowState.Normal
             Me.ShowInTaskbar = True
         Else
-            Me.WindowState = FormWindowState.Minimized
             Me.ShowInTaskbar = False
+            Me.WindowState = FormWindowState.Minimized
         End If
     End Sub
 
