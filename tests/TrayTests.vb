@@ -1,0 +1,19 @@
+Imports System.Reflection
+
+Public Class TrayTests
+    Inherits FormTest
+
+    <Fact>
+    Public Sub DoubleClickingTheTrayIconTogglesTheWindow()
+        Start()
+        Dim oDoubleClick As MethodInfo = GetType(NotifyIcon).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        oDoubleClick.Invoke(TrayIcon(), New Object() {EventArgs.Empty})
+        WaitFor(FormWindowState.Minimized)
+        Assert.Equal(FormWindowState.Minimized, oForm.WindowState)
+        Assert.False(oForm.ShowInTaskbar)
+        oDoubleClick.Invoke(TrayIcon(), New Object() {EventArgs.Empty})
+        WaitFor(FormWindowState.Normal)
+        Assert.Equal(FormWindowState.Normal, oForm.WindowState)
+    End Sub
+
+End Class
