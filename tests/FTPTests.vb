@@ -14,6 +14,15 @@ Public Class FTPTests
         Return "<UseFTP>True</UseFTP><FTPIP>127.0.0.1</FTPIP><FTPID>wwip</FTPID><FTPPW>" & sPassword & "</FTPPW><UpdateFile>" & sUploadFile & "</UpdateFile><UpdateFileIPPosition>5</UpdateFileIPPosition><UpdateFileIPLength>21</UpdateFileIPLength>"
     End Function
 
+    ''' <summary>With the router window saved on 203.0.113.7, the router shows 203.0.113.8 and Poll Now is clicked.</summary>
+    Private Sub PollANewAddress(ByVal sFTPPassword As String)
+        RouterShows("203.0.113.7")
+        Start("<RouterURL>" & ROUTER_URL & "</RouterURL><LastIP>203.0.113.7</LastIP>" & FTPSettings(sFTPPassword))
+        SelectRouterIP("203.0.113.7")
+        RouterShows("203.0.113.8")
+        Click("btnGetIPNow")
+    End Sub
+
     <Fact>
     Public Sub GetSourceAndSavePositionOfTheUploadFile()
         Start("<UpdateFile>" & sUploadFile & "</UpdateFile>")
@@ -29,11 +38,7 @@ Public Class FTPTests
 
     <Fact>
     Public Sub ANewAddressIsWrittenInTheFileAndUploaded()
-        RouterShows("203.0.113.7")
-        Start("<RouterURL>" & ROUTER_URL & "</RouterURL><LastIP>203.0.113.7</LastIP>" & FTPSettings("wwip"))
-        SelectRouterIP("203.0.113.7")
-        RouterShows("203.0.113.8")
-        Click("btnGetIPNow")
+        PollANewAddress("wwip")
         Assert.Equal("", Status())
         Assert.Equal("<p>My IP: 203.0.113.8</p><p>Again: 203.0.113.8</p>", File.ReadAllText(sUploadFile))
         Assert.Equal(File.ReadAllText(sUploadFile), File.ReadAllText(FTP_DIR & "wwip-test-upload.htm"))
@@ -50,11 +55,7 @@ Public Class FTPTests
 
     <Fact>
     Public Sub ARefusedLoginOrAFileWithoutAnAddressUploadsNothing()
-        RouterShows("203.0.113.7")
-        Start("<RouterURL>" & ROUTER_URL & "</RouterURL><LastIP>203.0.113.7</LastIP>" & FTPSettings("wrong"))
-        SelectRouterIP("203.0.113.7")
-        RouterShows("203.0.113.8")
-        Click("btnGetIPNow")
+        PollANewAddress("wrong")
         Assert.EndsWith("Unable to Login to FTP Server!", Status())
         File.WriteAllText(sUploadFile, "<p>No address here</p>")
         Click("btnGetIPNow")
