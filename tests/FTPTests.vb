@@ -14,15 +14,6 @@ Public Class FTPTests
         Return "<UseFTP>True</UseFTP><FTPIP>127.0.0.1</FTPIP><FTPID>wwip</FTPID><FTPPW>" & sPassword & "</FTPPW><UpdateFile>" & sUploadFile & "</UpdateFile><UpdateFileIPPosition>5</UpdateFileIPPosition><UpdateFileIPLength>21</UpdateFileIPLength>"
     End Function
 
-    ''' <summary>With the router window saved on 203.0.113.7, the router shows 203.0.113.8 and Poll Now is clicked.</summary>
-    Private Sub PollANewAddress(ByVal sFTPPassword As String)
-        RouterShows("203.0.113.7")
-        Start("<RouterURL>" & ROUTER_URL & "</RouterURL><LastIP>203.0.113.7</LastIP>" & FTPSettings(sFTPPassword))
-        SelectRouterIP("203.0.113.7")
-        RouterShows("203.0.113.8")
-        Click("btnGetIPNow")
-    End Sub
-
     <Fact>
     Public Sub GetSourceAndSavePositionOfTheUploadFile()
         Start("<UpdateFile>" & sUploadFile & "</UpdateFile>")
@@ -38,7 +29,7 @@ Public Class FTPTests
 
     <Fact>
     Public Sub ANewAddressIsWrittenInTheFileAndUploaded()
-        PollANewAddress("wwip")
+        PollANewAddress(FTPSettings("wwip"))
         Assert.Equal("", Status())
         Assert.Equal("<p>My IP: 203.0.113.8</p><p>Again: 203.0.113.8</p>", File.ReadAllText(sUploadFile))
         Assert.Equal(File.ReadAllText(sUploadFile), File.ReadAllText(FTP_DIR & "wwip-test-upload.htm"))
@@ -55,7 +46,7 @@ Public Class FTPTests
 
     <Fact>
     Public Sub ARefusedLoginOrAFileWithoutAnAddressUploadsNothing()
-        PollANewAddress("wrong")
+        PollANewAddress(FTPSettings("wrong"))
         Assert.EndsWith("Unable to Login to FTP Server!", Status())
         File.WriteAllText(sUploadFile, "<p>No address here</p>")
         Click("btnGetIPNow")

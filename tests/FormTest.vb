@@ -53,6 +53,15 @@ Public MustInherit Class FormTest
         Click("btnGetWANIPPosition")
     End Sub
 
+    ''' <summary>Starts on the given settings with the router window saved on 203.0.113.7, then the router shows 203.0.113.8 and Poll Now is clicked.</summary>
+    Protected Sub PollANewAddress(ByVal sSettings As String)
+        RouterShows("203.0.113.7")
+        Start("<RouterURL>" & ROUTER_URL & "</RouterURL><LastIP>203.0.113.7</LastIP>" & sSettings)
+        SelectRouterIP("203.0.113.7")
+        RouterShows("203.0.113.8")
+        Click("btnGetIPNow")
+    End Sub
+
     ''' <summary>Lets the window manager answer until the window is in the given state.</summary>
     Protected Sub WaitFor(ByVal eState As FormWindowState)
         For i As Integer = 1 To 100

@@ -3,11 +3,7 @@ Public Class PollTests
 
     <Fact>
     Public Sub PollNowShowsANewAddressAndSavesIt()
-        RouterShows("203.0.113.7")
-        Start("<RouterURL>" & ROUTER_URL & "</RouterURL><LastIP>203.0.113.7</LastIP>")
-        SelectRouterIP("203.0.113.7")
-        RouterShows("203.0.113.8")
-        Click("btnGetIPNow")
+        PollANewAddress("")
         Assert.Equal("203.0.113.8", Ctl(Of Label)("lblCurrentIP").Text)
         Assert.Equal("Watch WAN IP: 203.0.113.8", TrayIcon().Text)
         Assert.Contains("<LastIP>203.0.113.8</LastIP>", File.ReadAllText(sConfigFile))
