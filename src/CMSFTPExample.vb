@@ -27,7 +27,8 @@ Public Class CMSFTPExample
     End Sub
 
     ''' <summary>
-    ''' Connects and logs on. False when the server refuses the user ID or password.
+    ''' Connects and logs on. False when the server refuses the user ID or password; CloseConnection
+    ''' still ends the connection.
     ''' </summary>
     Public Function Login() As Boolean
         Try
@@ -36,7 +37,6 @@ Public Class CMSFTPExample
 2:          SendCommand("", "220")
 3:          SendCommand("USER " & sUserID, "331")
 4:          If SendCommand("PASS " & sPassword, "") Like "230*" Then Return True
-            oControl.Close()
             Return False
         Catch ex As Exception
             Throw New Exception("Error in " & MODULE_NAME & " : Login at line " & Erl() & ". " & ex.Message, ex)
@@ -65,16 +65,22 @@ Public Class CMSFTPExample
         Catch ex As Exception
             Throw New Exception("Error in " & MODULE_NAME & " : UploadFile at line " & Erl() & ". " & ex.Message, ex)
         Finally
+            If Not oData Is Nothing Then oData.Close()
             oData = Nothing
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Says QUIT and closes the control connection, if Login opened one.
+    ''' </summary>
     Public Sub CloseConnection()
+        If oControl Is Nothing Then Exit Sub
         Try
 1:          SendCommand("QUIT", "221")
-            oControl.Close()
         Catch ex As Exception
             Throw New Exception("Error in " & MODULE_NAME & " : CloseConnection at line " & Erl() & ". " & ex.Message, ex)
+        Finally
+            oControl.Close()
         End Try
     End Sub
 

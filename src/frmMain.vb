@@ -220,7 +220,7 @@ Public Class frmMain
 
     Private Sub btnSelectUploadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectUploadFile.Click
         Try
-2:          OpenFileDialog1.ShowDialog()
+2:          If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             OpenFileDialog1.Multiselect = False
 4:          txtFTPUploadFile.Text = OpenFileDialog1.FileName
 6:          oConfig.UpdateFile = txtFTPUploadFile.Text()
@@ -329,6 +329,8 @@ Public Class frmMain
         Catch ex As Exception
             Throw New Exception("Error in frmMain : PollRouter at line " & Erl() & ". " & ex.Message, ex)
         Finally
+            If Not sr Is Nothing Then sr.Close()
+            If Not HttpWResp Is Nothing Then HttpWResp.Close()
             sr = Nothing
             webReq = Nothing
         End Try
@@ -479,6 +481,7 @@ Public Class frmMain
         Catch ex As Exception
             Throw New Exception(ex.Message & " Error in frmMain : UpdateFTPFileIP at line " & Erl() & ".", ex)
         Finally
+            If Not sw Is Nothing Then sw.Close()
             ipClass = Nothing
             sw = Nothing
         End Try
@@ -492,11 +495,11 @@ Public Class frmMain
             'do the login 
 1:          If ftp.Login() = False Then Throw New Exception("Error in frmMain : FTPUploadFile at line " & Err.Erl & ". Unable to Login to FTP Server!")
 2:          ftp.UploadFile(oConfig.UpdateFile)
-            ftp.CloseConnection()
 
         Catch ex As Exception
             Throw New Exception("Error in frmMain : FTPUploadFile at line " & Erl() & ". " & ex.Message, ex)
         Finally
+            If Not ftp Is Nothing Then ftp.CloseConnection()
             ftp = Nothing
         End Try
 
@@ -504,8 +507,9 @@ Public Class frmMain
 
     Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
         btnGetIPNow_Click(Me, New EventArgs)
-        ' Refills the countdown after each poll so it tracks PollTimer.
-        pbCountdown.Value = oConfig.PollingInterval * 60 * 1000
+        ' Refills the countdown after each poll so it tracks PollTimer, whose interval, like the
+        ' countdown's Maximum, is set when polling starts.
+        pbCountdown.Value = pbCountdown.Maximum
     End Sub
 
     Private Sub ProgressTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgressTimer.Tick
@@ -524,6 +528,7 @@ Public Class frmMain
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
+        MyBase.OnResize(e)
         ' Any minimize hides the taskbar button. The tray icon's double-click restores the window.
         If Me.WindowState = FormWindowState.Minimized Then Me.ShowInTaskbar = False
     End Sub

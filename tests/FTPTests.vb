@@ -18,6 +18,13 @@ Public Class FTPTests
     Public Sub GetSourceAndSavePositionOfTheUploadFile()
         Start("<UpdateFile>" & sUploadFile & "</UpdateFile>")
         Ctl(Of TabControl)("tabConfig").SelectedIndex = 2
+        ' Browse, then Cancel in the file dialog as soon as it shows: the upload file stays.
+        Dim tmrCancel As New Timer With {.Interval = 500}
+        AddHandler tmrCancel.Tick, Sub() Application.OpenForms.Cast(Of Form).First(Function(f) f.Modal).Close()
+        tmrCancel.Start()
+        Click("btnSelectUploadFile")
+        tmrCancel.Stop()
+        Assert.Equal(sUploadFile, Ctl(Of TextBox)("txtFTPUploadFile").Text)
         Click("btnFTPGetUploadFileSource")
         Dim txtSource As TextBox = Ctl(Of TextBox)("txtFTPUploadFileSource")
         Assert.Equal(File.ReadAllText(sUploadFile), txtSource.Text)

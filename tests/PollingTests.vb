@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 Public Class PollingTests
     Inherits FormTest
 
@@ -16,6 +18,12 @@ Public Class PollingTests
         Assert.Equal(300000, pbCountdown.Maximum)
         Assert.Equal(300000, pbCountdown.Value)
         Assert.Equal(-3000, pbCountdown.Step)
+        ' A longer interval typed while polling: the next tick refills the countdown of the running timer.
+        Ctl(Of TextBox)("txtRouterPollingInterval").Text = "10"
+        oForm.ValidateChildren()
+        Dim tmrPoll As Timer = oForm.GetType().GetProperty("PollTimer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oForm, Nothing)
+        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tmrPoll, New Object() {EventArgs.Empty})
+        Assert.Equal(300000, pbCountdown.Value)
         Click("btnStop")
         Assert.Equal("Polling Stopped.", Status())
         Assert.False(pbCountdown.Visible)

@@ -6,6 +6,10 @@ Public Class TrayTests
     <Fact>
     Public Sub DoubleClickingTheTrayIconTogglesTheWindow()
         Start()
+        Dim iResized As Integer
+        AddHandler oForm.Resize, Sub() iResized += 1
+        oForm.Width += 20
+        Assert.Equal(1, iResized)
         Dim oDoubleClick As MethodInfo = GetType(NotifyIcon).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
         oDoubleClick.Invoke(TrayIcon(), New Object() {EventArgs.Empty})
         WaitFor(FormWindowState.Minimized)
