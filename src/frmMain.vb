@@ -364,7 +364,7 @@ Public Class frmMain
         ' window is taken.
         Dim ipClass As New Regex("\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}")
 
-        Dim i As Boolean
+        Dim bRouterOffline As Boolean
         Dim KeyIPFromFTP As String
         Try
             bIPChanged = False
@@ -375,8 +375,8 @@ Public Class frmMain
 
             ' This is also True when the window held no dotted quad, because Match then yields an
             ' empty string.
-            i = RouterIsOffline(lblCurrentIP.Text)
-            If i Then
+            bRouterOffline = RouterIsOffline(lblCurrentIP.Text)
+            If bRouterOffline Then
                 NotifyIcon.Text = "Watch WAN IP: " & lblCurrentIP.Text() & OFFLINE_MSG
                 UpdateStatus("Router appears offline. Check WWIP Router Configuration and router hardware connection.", Color.Red)
             Else
@@ -387,7 +387,7 @@ Public Class frmMain
             ' A change is recognised only when the scraped address differs from the saved LastIP
             ' and the router is not offline. Exit Sub skips the upload-file comparison below
             ' because the change is already known.
-            If lblCurrentIP.Text <> oConfig.LastIP And i = False Then
+            If lblCurrentIP.Text <> oConfig.LastIP And bRouterOffline = False Then
                 bIPChanged = True
                 Exit Sub
             End If
@@ -395,7 +395,7 @@ Public Class frmMain
             ' Even when LastIP matches, the address saved in the upload file (at its saved
             ' position) is also checked. A file that has fallen behind is still rewritten and
             ' uploaded. An empty current IP never counts as a change.
-            If chkUseFTP.Checked = True And i = False Then
+            If chkUseFTP.Checked = True And bRouterOffline = False Then
                 btnFTPGetUploadFileSource_Click(Me, New System.EventArgs)
 6:              txtFTPUploadFileSource.Select(oConfig.UpdateFileIPPosition, oConfig.UpdateFileIPLength)
                 KeyIPFromFTP = txtFTPUploadFileSource.SelectedText
