@@ -399,7 +399,7 @@ Public Class frmMain
                 btnFTPGetUploadFileSource_Click(Me, New System.EventArgs)
 6:              txtFTPUploadFileSource.Select(oConfig.UpdateFileIPPosition, oConfig.UpdateFileIPLength)
                 KeyIPFromFTP = txtFTPUploadFileSource.SelectedText
-8:              KeyIPFromFTP = Regex.Match(KeyIPFromFTP, "\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}").Value
+8:              KeyIPFromFTP = ipClass.Match(KeyIPFromFTP).Value
                 If lblCurrentIP.Text <> KeyIPFromFTP And lblCurrentIP.Text.Length > 0 Then
                     bIPChanged = True
                 End If
@@ -460,7 +460,7 @@ Public Class frmMain
 4:          txtFTPUploadFileSource.Select(oConfig.UpdateFileIPPosition, oConfig.UpdateFileIPLength)
 
 6:          UpdateFileIP = txtFTPUploadFileSource.SelectedText
-            UpdateFileIP = Regex.Match(UpdateFileIP, "\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}").Value
+            UpdateFileIP = ipClass.Match(UpdateFileIP).Value
             'update with the new ip address only if it has changed
             If oConfig.LastIP <> UpdateFileIP Then oConfig.LastIP = UpdateFileIP
 
